@@ -31,8 +31,9 @@ Module USBIO
     End Function
 
     Public Function ReadFromSPI16(ByVal device As Byte, ByVal Register As Byte, ByRef data As Integer) As Integer
-        If IO.File.Exists(RegisterFile(Register)) Then
-            data = CInt(IO.File.ReadAllText(RegisterFile(Register)))
+        Dim path As String = RegisterFile(Register)
+        If IO.File.Exists(path) Then
+            data = CInt(IO.File.ReadAllText(path))
         Else
             data = 0
         End If
