@@ -418,7 +418,7 @@ Public Class Form1
 
         rc = USBDeviceDetect(0)
 
-        If rc <> 1 Then
+        If rc = 1 Then
             ToolStripStatusLabel3.Text = "USB Connected"
 
         Else
