@@ -53,21 +53,15 @@ Public Class Form1Tests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub Filter650MHz_SetsBits8To6()
+    ' Filter 650 MHz sets bits 8..6 to 101; Power Mode Aux sets bit 10.
+    <Theory>
+    <InlineData("cmbFilter", 5, &H140, &H1C0)>
+    <InlineData("cmbPower", 1, &H400, &H600)>
+    Public Sub ComboChoice_SetsItsBits(ByVal combo As String, ByVal index As Integer, ByVal expected As Integer, ByVal mask As Integer)
         Using form As New Form1
             form.Show()
-            Find(Of ComboBox)(form, "cmbFilter").SelectedIndex = 5
-            Assert.Equal(&H140, WriteWord(form) And &H1C0)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub PowerModeAux_SetsBit10()
-        Using form As New Form1
-            form.Show()
-            Find(Of ComboBox)(form, "cmbPower").SelectedIndex = 1
-            Assert.Equal(&H400, WriteWord(form) And &H600)
+            Find(Of ComboBox)(form, combo).SelectedIndex = index
+            Assert.Equal(expected, WriteWord(form) And mask)
         End Using
     End Sub
 
