@@ -418,7 +418,7 @@ Public Class Form1
 
         rc = USBDeviceDetect(0)
 
-        If rc = 1 Then
+        If rc = ERROR_OK Then
             ToolStripStatusLabel3.Text = "USB Connected"
 
         Else
@@ -456,9 +456,9 @@ Public Class Form1
     ''' </summary>
     Private Sub StatusInfo(ByVal Register As Byte)
         Select Case rc
-            Case 0
+            Case ERROR_NA
                 ToolStripStatusLabel4.Text = "All ACK," & rc
-            Case 1
+            Case ERROR_OK
                 ToolStripStatusLabel3.Text = "USB Connected"
                 ToolStripStatusLabel4.Text = "All ACK," & rc
             Case ERROR_USBIO
