@@ -489,7 +489,7 @@ Public Class Form1
 
         ' Uses the same &HA0 as Write and register &HC0, which is the write register &H40 with bit
         ' 7 set. data is compared with data_x straight after.
-        rc = ReadFromSPI16(&H0 + &HA0, Register, data)
+        rc = ReadFromSPI16(&HA0, Register, data)
 
         ' data_x holds the last word sent by btnWrite_Click and is 0 until then. Read-back is
         ' decoded only when it equals that word.
