@@ -45,7 +45,6 @@ Public Class Form1
     ''' and upper-case A-F add nothing and shorten the result.
     ''' </summary>
     Public Function CONVHEXTOBIN(ByVal STRNO As String) As String
-        Dim x As Integer
         Dim BINNO As String
         Dim BIN As String
         Dim i As Integer
