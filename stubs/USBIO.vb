@@ -2,26 +2,19 @@
 ' to be had here. The chip keeps one 16-bit word per register address; as the real chip stays
 ' powered while the program is closed, each word is kept in a file in the temp folder.
 Module USBIO
-    Dim DeviceIndex As Byte
-    Dim PortBDirection As Byte
-    Dim PortBValue As Byte
-
     Private Function RegisterFile(ByVal Register As Byte) As String
         Return IO.Path.Combine(IO.Path.GetTempPath(), "LMH6518-reg" & Hex(Register And &H7F))
     End Function
 
     Public Function USBDeviceDetect(ByVal index As Byte) As Integer
-        DeviceIndex = index
         Return Form1.ERROR_OK
     End Function
 
     Public Function WriteToPortBConfig(ByVal direction As Byte) As Integer
-        PortBDirection = direction
         Return Form1.ERROR_OK
     End Function
 
     Public Function WriteToPortB(ByVal value As Byte) As Integer
-        PortBValue = value
         Return Form1.ERROR_OK
     End Function
 
